@@ -1,0 +1,2 @@
+Public Class GenFunction
+End Class
