@@ -19,7 +19,7 @@ Partial Class PPortal_ActivateAccount
             ' Decoding turns entity-encoded markup in the template into live HTML.
             html = Server.HtmlDecode(sr.ReadToEnd())
             sr.Close()
-            DivActivationSub.InnerHtml = html.ToString
+            DivActivationSub.InnerHtml = html
             'Update Flag & Status
             If objUserBll.ActivateUser(Request("ActivationId")) = True Then
                 ' DivActivationSub sits inside divActivation, so the template text shows only on
